@@ -99,7 +99,7 @@ Public Class ClsDB
     ''' </summary>
     Public Sub _JetSub()
         Dim _FlgSQLite As Boolean
-        Dim _WkTxt, _WkTxt1 As String
+        Dim _WkTxt1 As String = ""
         Dim _BrkPos As Integer
         Dim _WkB4, _WkAf As String
 
@@ -257,6 +257,8 @@ Public Class ClsDB
             End Using
         Catch ex As Exception
             _LogOut(ex)
+        Finally
+            _Done = _FlgSQLite : _ScdRead = _WkTxt1
         End Try
     End Sub
 
@@ -265,7 +267,7 @@ Public Class ClsDB
     ''' </summary>
     Public Sub _SQLiteSubOld()
         Dim _FlgSQLite As Boolean
-        Dim _WkTxt, _WkTxt1 As String
+        Dim _WkTxt1 As String = ""
         Dim _BrkPos As Integer
         Dim _WkB4, _WkAf As String
 
@@ -397,6 +399,8 @@ Public Class ClsDB
             End Using
         Catch ex As Exception
             _LogOut(ex)
+        Finally
+            _Done = _FlgSQLite : _ScdRead = _WkTxt1
         End Try
     End Sub
 
@@ -407,7 +411,7 @@ Public Class ClsDB
     ''' </summary>
     Public Sub _SQLiteSubNew()
         Dim _FlgSQLite As Boolean
-        Dim _WkTxt, _WkTxt1 As String
+        Dim _WkTxt1 As String = ""
         Dim _WkB4 As String
 
         Try
@@ -470,19 +474,18 @@ Public Class ClsDB
                                     Else
                                         '通常の予定
                                         _FlgSQLite = True
-                                        ' Only the display part _GK(0) is used here, both for the
-                                        ' shown line and for the spoken list. The hiragana reading
-                                        ' in _GK(1) is not read.
+                                        ' The display part _GK(0) is shown, and the hiragana
+                                        ' reading _GK(1) is spoken.
                                         _GK = _GetKana(CType(!コメント, String))   'コメントから予定コメントと音声読み上げに分離
                                         If _GK(0) <> "" Then
                                             _WkB4 = _GK(0)
                                             If _WkB4 <> "" Then
                                                 _WkTxt &= "◆ " & _WkB4 & vbNewLine
-                                                _WkTxt1 &= _WkB4 & "、"
+                                                _WkTxt1 &= _GK(1) & "、"
                                                 _WkScd = New _ScdStrc
                                                 _WkScd._STim = !開始時刻     '開始時刻
                                                 _WkScd._ETim = !終了時刻     '終了時刻
-                                                _WkScd._Str = _WkB4          '文字列
+                                                _WkScd._Str = _GK(1)         '文字列
                                                 _WkScd._BShtDwn = False
                                                 _WkScd._BRbt = False
                                                 _WkScd._EShtDwn = False
@@ -512,7 +515,7 @@ Public Class ClsDB
                                     '＊＊＊開始日が本日で、音声読み上げの項目がある場合*********************************
                                     _FlgSQLite = True
                                     _GK = _GetKana(CType(!コメント, String))   'コメントから予定コメントと音声読み上げに分離
-                                    If _GK(0) <> "" Then _WkTxt = _GK(0)
+                                    If _GK(0) <> "" Then _WkTxt &= "◇ " & _GK(0) & vbNewLine
                                 End If
                             End With
                         End While
@@ -522,6 +525,8 @@ Public Class ClsDB
             End Using
         Catch ex As Exception
             _LogOut(ex)
+        Finally
+            _Done = _FlgSQLite : _ScdRead = _WkTxt1
         End Try
     End Sub
 

@@ -292,9 +292,9 @@ Exit_Proc:      'ホバーによるコマンドは中止
         Try
             _F1HoverRun = False
             _FrmHvr = False
-            If Me.Visible = False Then
+            If _FormMain.Visible = False Then
                 If _RqInfWin Then _FormMini.Hide() '隠す
-                Me.Show() 'システムトレイのクリックと同等の動作
+                _FormMain.Show() 'システムトレイのクリックと同等の動作
                 _SetTopMost(1) 'Topmost復帰
             End If
             ' _SetTopMost(1) runs even when the form is already visible, so this item also
@@ -308,19 +308,19 @@ Exit_Proc:      'ホバーによるコマンドは中止
     Private Sub _MI_End_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_End.Click
         Try
             ' Order matters: stop, mark normal end, restore the original volume, hide the tray
-            ' icon so it does not linger after exit, save settings, then close.
+            ' icon so it does not linger after exit, save settings, then end the program.
             If _InPlay Then _StopPlay()
             _Terminate = True  'プログラムの一連の処理の正常終了を表すフラグ
             _SetVol(_OrgVolR, _OrgVolL)
             _FormMain._NI.Visible = False   'システムトレイ解除
             _IniOut()
-            Me.Close()
+            Application.Exit()
         Catch ex As Exception
             _LogOut(ex)
         End Try
     End Sub
 
-    Private Sub _MI_Fwd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_Fwd.Click
+    Friend Sub _MI_Fwd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_Fwd.Click
         Try
             _FormMain._B_FF.Enabled = False
             _FeedPlay("N")
@@ -346,7 +346,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
         End Try
     End Sub
 
-    Private Sub _MI_Play_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_Play.Click
+    Friend Sub _MI_Play_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_Play.Click
         Try
             _FormMain._B_Play.Enabled = False
             If _RqRptSel AndAlso _FormMain._LB_PL_Cur.Items.Count > 0 AndAlso _FormMain._LB_PL_Cur.SelectedItems.Count > 0 Then
@@ -364,7 +364,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
         End Try
     End Sub
 
-    Private Sub _MI_Rew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_Rew.Click
+    Friend Sub _MI_Rew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_Rew.Click
         Try
             _FormMain._B_Rew.Enabled = False
 
@@ -388,7 +388,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
         End Try
     End Sub
 
-    Private Sub _MI_Stop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_Stop.Click
+    Friend Sub _MI_Stop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_Stop.Click
         Try
             _FormMain._B_Stop.Enabled = False
             _StopPlay()
@@ -397,7 +397,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
         End Try
     End Sub
 
-    Private Sub _MI_VolDn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_VolDn.Click
+    Private Sub _MI_VolUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_VolUp.Click
         Try
             ' Steps of 5, capped at 100: 90 becomes 95, and any of 96 to 100 becomes 100.
             If _FormMain._HSB_BaseVol.Value > 95 Then
@@ -416,7 +416,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
         End Try
     End Sub
 
-    Private Sub _MI_VolUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_VolUp.Click
+    Private Sub _MI_VolDn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _MI_VolDn.Click
         Try
             ' Steps of 5 with a floor of 1: 20 becomes 15, and any of 1 to 5 becomes 1.
             If _FormMain._HSB_BaseVol.Value < 6 Then
@@ -584,6 +584,121 @@ Exit_Proc:      'ホバーによるコマンドは中止
             _LogOut(ex)
         End Try
     End Sub
+#End Region
+
+#Region "フォームのロード・位置・サイズ"
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me_SizeChanged(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the three zones in screen coordinates, as the click and move handlers test
+    ''' Cursor.Position: the left and right edge strips _EdgW wide and the middle between them.
+    ''' </summary>
+    Private Sub Me_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Dim _B As Rectangle = Me.Bounds
+            _RectL = New Rectangle(_B.Left, _B.Top, _EdgW, _B.Height)
+            _RectC = New Rectangle(_B.Left + _EdgW, _B.Top, _B.Width - 2 * _EdgW, _B.Height)
+            _RectR = New Rectangle(_B.Right - _EdgW, _B.Top, _EdgW, _B.Height)
+        Catch ex As Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Remakes the bitmaps, rounds the corners and moves the zones with the new size.
+    ''' </summary>
+    Private Sub Me_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        _MakBMP()
+        Try
+            SetWindowRgn(Me.Handle, CreateRoundRectRgn(0, 0, Me.Width + 1, Me.Height + 1, 8, 8), True)
+        Catch ex As Exception
+            _LogOut(ex)   'gdi32/user32 は Windows のみ
+        End Try
+        Me_LocationChanged(sender, e)
+        Me.Invalidate()
+    End Sub
+#End Region
+
+#Region "タイマー"
+    Private _HovTim As Integer 'ポインタが中央で止まっている ms
+    Private _AftTim As Integer 'コマンド後に時間表示が赤い ms
+
+    ''' <summary>
+    ''' Every 64 ms: the title, progress and time label; the hover command once the pointer has
+    ''' rested on the middle for _F3HoverInt ms; the time label's colour back half a second after a
+    ''' command; the main window's buttons back, as the play state says, after a menu command.
+    ''' </summary>
+    Private Sub _Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles _Timer.Elapsed
+        Try
+            _DrawInf()
+
+            If _F3HoverRun AndAlso _RectC.Contains(Cursor.Position) AndAlso Cursor.Position = _WkPnt Then
+                _HovTim += CInt(_Timer.Interval)
+                If _HovTim >= _F3HoverInt Then
+                    _F3HoverRun = False
+                    _HovTim = 0
+                    _DoHover()
+                End If
+            Else
+                _HovTim = 0
+                _WkPnt = Cursor.Position
+            End If
+
+            If _F3AftHovRun Then
+                _AftTim += CInt(_Timer.Interval)
+                If _AftTim >= 500 Then
+                    _F3AftHovRun = False
+                    _AftTim = 0
+                    _Fm3Col = Color.Blue
+                End If
+            End If
+
+            If _F1ResetRun Then
+                _F1ResetRun = False
+                _FormMain._B_Rew.Enabled = _InPlay
+                _FormMain._B_Play.Enabled = Not _InPlay
+                _FormMain._B_FF.Enabled = _InPlay
+                _FormMain._B_Stop.Enabled = _InPlay
+            End If
+        Catch ex As Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Draws _BMP_Base into _BMP_Mrg with, while playing, the progress over the middle and the
+    ''' title within _TitleW, and shows "(elapsed / length)" in the time label.
+    ''' </summary>
+    Private Sub _DrawInf()
+        If _BMP_Mrg Is Nothing Then Exit Sub
+        Dim _Pos, _Dur As Double
+        If _InPlay Then
+            _Pos = _WMP.controls.currentPosition
+            _Dur = _WMP.currentMedia.duration
+        End If
+        Using _G As Graphics = Graphics.FromImage(_BMP_Mrg)
+            _G.DrawImage(_BMP_Base, 0, 0)
+            If _InPlay Then
+                Using _GP As Graphics = Graphics.FromImage(_BMP_Prg), _Br As New SolidBrush(Color.FromArgb(96, Color.Navy))
+                    _GP.Clear(Color.Transparent)
+                    If _Dur > 0 Then _GP.FillRectangle(_Br, 0, 0, CInt(_BMP_Prg.Width * Math.Min(1, _Pos / _Dur)), _BMP_Prg.Height)
+                End Using
+                _G.DrawImage(_BMP_Prg, _EdgW, 0)
+                TextRenderer.DrawText(_G, IO.Path.GetFileNameWithoutExtension(_WMP.URL), Me.Font,
+                    New Rectangle(_EdgW, 0, _TitleW, _Fm3H), Color.Black,
+                    TextFormatFlags.SingleLine Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            End If
+        End Using
+        _DurTimeStr = "(" & _MinSec(_Pos) & " / " & _MinSec(_Dur) & ")"
+        _LDurTimeChg()
+        Me.Invalidate()
+    End Sub
+
+    Private Shared Function _MinSec(ByVal _Sec As Double) As String
+        Return (CInt(Math.Floor(_Sec)) \ 60).ToString("00") & ":" & (CInt(Math.Floor(_Sec)) Mod 60).ToString("00")
+    End Function
 #End Region
 
 #Region "デリゲート"

@@ -191,6 +191,7 @@ Handles MyBase.Load
             Else
                 _L_ShutDown.Text = ""
             End If
+            _L_ShutDown.Visible = _RqShutDown2
 
 
             '大 小 Window Small
@@ -435,6 +436,8 @@ Handles MyBase.Load
             If _RqInfWinSmall = True Then _Fm3W = 240 Else _Fm3W = 300
             _TitleW = _Fm3W - 110   'Labelにタイトル長あわせる巾　全体巾-110
 
+            _RqOfset = CInt(_UD_Offset.Value)
+
             ' Places the mini window at the bottom right, 20 px from the right edge and 10 px plus
             ' the offset above the bottom. For example, a 1920-wide screen with the small window
             ' gives x = 1920 - 240 - 20 = 1660.
@@ -447,8 +450,6 @@ Handles MyBase.Load
 
             ' Value is Decimal; CInt rounds to the nearest integer, with halves going to even.
             _IntvM = CInt(_UD_Base_Int_M.Value)
-
-            _RqOfset = CInt(_UD_Offset.Value)
 
             'Form1 top most 表面
             _FormMain.TopMost = _RqTop

@@ -11,6 +11,7 @@ Public Class FormWarn
 
     Private Sub _B_Cnl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _B_Cnl.Click
         Me.Hide()
+        _Tim_ShtDwn.Stop()
         _RqShutDown = False
     End Sub
 
