@@ -174,7 +174,6 @@ Public Module ModMain
         _FormMain.TopMost = _RqTop
         _StyleChg()
         _FormMini.Bounds = New Rectangle(_ScrnW - _Fm3W - 20, _ScrnH - _Fm3H - 10 - _RqOfset, _Fm3W, _Fm3H)
-        If _RqInfWin Then _FormMini.Show()
         _FormMain._NI.Visible = True
         If Not _RqTray Then _FormMain.Show()
         _MakTick()
@@ -233,7 +232,7 @@ Public Module ModMain
                     Dim _P As Integer = _Ln.IndexOf("=")
                     If _P < 1 Then Continue For
                     If _Ln.Substring(0, _P) = "Itm" Then
-                        Dim _O As Object = New _ItmStrc
+                        Dim _O As ValueType = New _ItmStrc     'ValueType: Object would hand SetValue a copy
                         For Each _Pair As String In _Ln.Substring(_P + 1).Split(CChar(vbTab))
                             Dim _Fld = GetType(_ItmStrc).GetField(_Pair.Substring(0, _Pair.IndexOf(":")))
                             If _Fld IsNot Nothing Then _Fld.SetValue(_O, Convert.ChangeType(_Pair.Substring(_Pair.IndexOf(":") + 1), _Fld.FieldType))

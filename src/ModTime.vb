@@ -10,11 +10,12 @@ Public Module ModTime
     Private _ScdDay As Date
 
     ''' <summary>
-    ''' Takes the settings at once (after FormOpt OK and at start): the zone in force is applied
-    ''' again and today's schedule is read.
+    ''' Takes the settings at once (after FormOpt OK and at start): the strip is shown as 曲名ウィンドウ
+    ''' says, the zone in force is applied again and today's schedule is read.
     ''' </summary>
     Public Sub _MakTick()
         Try
+            _FormMini.Visible = _RqInfWin
             _ChkZone(Now, True)
             _ScdDay = Today
             _ClsDB._GetScd()
