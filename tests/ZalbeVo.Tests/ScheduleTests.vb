@@ -6,6 +6,11 @@ Imports System.Data.SQLite
 ''' </summary>
 Public Class ScheduleTests
 
+    Private Const NewSchema As String = "CREATE TABLE 予定データ (開始日 TEXT, 開始時刻 INTEGER, 終了時刻 INTEGER, 開始時動作 INTEGER, 終了時動作 INTEGER, コメント TEXT);" &
+        "CREATE TABLE メモデータ (開始日 TEXT, メモNo INTEGER, コメント TEXT)"
+    Private Const OldSchema As String = "CREATE TABLE ScheData (YMD TEXT, Time1 INTEGER, Time2 INTEGER, BeginScd INTEGER, EndScd INTEGER, Remark TEXT);" &
+        "CREATE TABLE ScheData2 (YMD TEXT, RqsDt INTEGER, Remark TEXT)"
+
     Private Shared Function Db(ByVal _File As String, ByVal ParamArray _Sql() As String) As String
         Dim _Dir = Path.Combine(Path.GetTempPath(), "zs" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(_Dir)
@@ -25,8 +30,7 @@ Public Class ScheduleTests
     <Fact> Public Sub NewSchemaGivesTodaysTextSpeechAndTheEarliestShutdownOrRestart()
         Env.Start()
         _ScdPlc = Db("OzScheduler6.sqlite",
-            "CREATE TABLE 予定データ (開始日 TEXT, 開始時刻 INTEGER, 終了時刻 INTEGER, 開始時動作 INTEGER, 終了時動作 INTEGER, コメント TEXT)",
-            "CREATE TABLE メモデータ (開始日 TEXT, メモNo INTEGER, コメント TEXT)",
+            NewSchema,
             "INSERT INTO 予定データ VALUES (@d, 540, 600, 1, 1, '会議|かいぎ'), (@d, 600, 660, 1, 1, '歯医者'), (@d, 700, 720, 1, 1, '|ギター')",
             "INSERT INTO 予定データ VALUES (@d, 1200, 1260, 5, 1, ''), (@d, 1100, 1150, 1, 4, ''), (@o, 60, 70, 4, 1, '明日')",
             "INSERT INTO メモデータ VALUES (@d, 1, '買い物|かいもの'), (@d, 2, '牛乳')")
@@ -45,8 +49,7 @@ Public Class ScheduleTests
     <Fact> Public Sub OldSchemaGivesTheSameAndANothingRunReservesNothing()
         Env.Start()
         _ScdPlc = Db("OzScheduler.sqlite",
-            "CREATE TABLE ScheData (YMD TEXT, Time1 INTEGER, Time2 INTEGER, BeginScd INTEGER, EndScd INTEGER, Remark TEXT)",
-            "CREATE TABLE ScheData2 (YMD TEXT, RqsDt INTEGER, Remark TEXT)",
+            OldSchema,
             "INSERT INTO ScheData VALUES (@d || ' 00:00:00', 540, 600, 1, 1, 'Dentist|はいしゃ'), (@d || ' 00:00:00', 600, 610, 1, 1, 'plain'), (@d || ' 00:00:00', 620, 630, 1, 1, '|ぎたー')",
             "INSERT INTO ScheData VALUES (@d || ' 00:00:00', 1300, 1320, 1, 5, ''), (@d || ' 00:00:00', 1330, 1400, 4, 1, '')",
             "INSERT INTO ScheData2 VALUES (@d || ' 00:00:00', 1, 'Memo|めも')")
@@ -58,8 +61,7 @@ Public Class ScheduleTests
         Assert.Equal(2, _ShutDownMode)
 
         _ScdPlc = Db("OzScheduler.sqlite",
-            "CREATE TABLE ScheData (YMD TEXT, Time1 INTEGER, Time2 INTEGER, BeginScd INTEGER, EndScd INTEGER, Remark TEXT)",
-            "CREATE TABLE ScheData2 (YMD TEXT, RqsDt INTEGER, Remark TEXT)")
+            OldSchema)
         _ClsDB._GetScdSub()
         Assert.Equal("", _Scd)
         Assert.False(_RqShutDown2)
@@ -67,8 +69,7 @@ Public Class ScheduleTests
 
     <Fact> Public Sub StartReadsTheScheduleAndThePopupShowsItUntilClicked()
         Dim _Dir = Db("OzScheduler6.sqlite",
-            "CREATE TABLE 予定データ (開始日 TEXT, 開始時刻 INTEGER, 終了時刻 INTEGER, 開始時動作 INTEGER, 終了時動作 INTEGER, コメント TEXT)",
-            "CREATE TABLE メモデータ (開始日 TEXT, メモNo INTEGER, コメント TEXT)",
+            NewSchema,
             "INSERT INTO メモデータ VALUES (@d, 1, 'ゴミ出し')")
         Env.Start("RqScd=True" & vbLf & "ScdPlc=" & _Dir)
         For _i = 1 To 50
