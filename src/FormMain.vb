@@ -131,7 +131,7 @@ Public Class FormMain
     ''' Each second: the next entry when a track has ended (not while dropped files play), the
     ''' schedule popup once the day's text has been read, and the work of each new minute.
     ''' </summary>
-    Friend Sub _Tim_Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Tim_Clock.Tick
+    Private Sub _Tim_Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Tim_Clock.Tick
         Try
             If _InPlay AndAlso Not _InPause AndAlso Not _InIntrpt Then
                 Dim _St As WMPLib.WMPPlayState = _WMP.playState
