@@ -112,9 +112,9 @@ Public Class ClsDB
                 Using CMD As New OleDbCommand()
                     CN.ConnectionString = _DBStr
                     CMD.Connection = CN
-                    ' Jet needs the date as a #...# literal. In a .NET format string '/' is the
-                    ' current culture's date separator, not a fixed slash.
-                    CMD.CommandText = "SELECT * FROM ScheData WHERE YMD=#" & Now.ToString("yyyy/MM/dd") & "# ORDER BY Time1"
+                    ' Jet needs the date as a #...# literal, with slashes whatever the culture's
+                    ' date separator.
+                    CMD.CommandText = "SELECT * FROM ScheData WHERE YMD=#" & Now.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "# ORDER BY Time1"
                     CN.Open()
                     Using dtrU As OleDbDataReader = CMD.ExecuteReader()
                         While dtrU.Read
@@ -223,7 +223,7 @@ Public Class ClsDB
                 Using CMD As New OleDbCommand()
                     CN.ConnectionString = _DBStr
                     CMD.Connection = CN
-                    CMD.CommandText = "SELECT * FROM ScheData2 WHERE YMD=#" & Now.ToString("yyyy/MM/dd") & "# ORDER BY RqsDt"
+                    CMD.CommandText = "SELECT * FROM ScheData2 WHERE YMD=#" & Now.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & "# ORDER BY RqsDt"
                     CN.Open()
                     Using dtrU As OleDbDataReader = CMD.ExecuteReader()
                         'データを読み込む

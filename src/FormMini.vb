@@ -210,6 +210,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
     _L_DurTime.DragDrop, _
     MyBase.DragDrop
         Try
+            _InDrop = False     'ドロップの後に DragLeave は来ない
             ' Drops are ignored while paused. The file list goes to a separate thread, so
             ' _IntrptThr runs off the UI thread and the drag source is released at once.
             If e.Effect = DragDropEffects.Copy AndAlso Not _InPause Then
@@ -265,6 +266,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
 
         Try
             _Itm = CType(sender, ToolStripItem) 'DropDownItemsを持つメニュー項目 ここでは「ボリューム」か「操作」
+            If TypeOf CType(_Itm, ToolStripMenuItem).DropDown Is ContextMenuStrip Then Exit Sub '作り直し済み
             For Each _SubMenu As System.Windows.Forms.ToolStripItem In (DirectCast(_Itm, ToolStripMenuItem).DropDownItems)  '一つづつ下位のメニュー項目を取り出す
                 _IList.Add(_SubMenu)
             Next
@@ -272,7 +274,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
             'DropDownItemsはコレクションであり、一つの項目を消すとその分シフトしていき項目が全部は取り出せない
             'メニュー項目をIListに保存しておいてから、メニューにし直す
             _Menu = CType(_Itm, ToolStripMenuItem)   'テンポラリのメニュー項目には親メニューのDropDownMenuItemsとして振る舞って欲しい
-            ' A new drop-down is built on every opening so the image margin can be hidden. Adding
+            ' A new drop-down is built on the first opening so the image margin can be hidden. Adding
             ' an item to another strip takes it from its old owner, which is why the items were
             ' copied to _IList first.
             _Menu.DropDown = New ContextMenuStrip   'DropDownはToolStripDropDownを継承した型であり、ToolStripDropDownMenuに入れられる

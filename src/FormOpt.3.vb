@@ -276,11 +276,11 @@ Handles MyBase.Load
                 _ChkB_PL_Chg.Checked = _Itms(_SelItm)._PLChg
                 If _Itms(_SelItm)._PLChg = True Then
 
-                    ' FindString matches by prefix, ignoring case, and returns -1 when nothing
-                    ' matches, which leaves no selection.
+                    ' FindStringExact matches the whole name, ignoring case, and returns -1 when
+                    ' nothing matches, which leaves no selection.
                     If _CbBx_PL_Zone.Items.Count > 0 AndAlso _
                     _Itms(_SelItm)._PLFile <> "" _
-                    Then _CbBx_PL_Zone.SelectedIndex = _CbBx_PL_Zone.FindString(_Itms(_SelItm)._PLFile)
+                    Then _CbBx_PL_Zone.SelectedIndex = _CbBx_PL_Zone.FindStringExact(_Itms(_SelItm)._PLFile)
 
                     _CbBx_PL_Zone.Enabled = True
 
@@ -385,7 +385,7 @@ Handles MyBase.Load
                 _SelItm < _Itms.Count AndAlso _
                 _Itms(_SelItm)._PLFile <> "" _
                 Then _CbBx_PL_Zone.SelectedIndex =
-                _CbBx_PL_Zone.FindString(_Itms(_SelItm)._PLFile) _
+                _CbBx_PL_Zone.FindStringExact(_Itms(_SelItm)._PLFile) _
                 Else _CbBx_PL_Zone.SelectedIndex = 0
 
             End If
@@ -617,7 +617,7 @@ Handles MyBase.Load
 
 
                 '再生リストComboBox Load
-                If _CbBx_PL_Dft.FindString(_MakePL) = -1 Then _MakeCbBx_PL()
+                If _CbBx_PL_Dft.FindStringExact(_MakePL) = -1 Then _MakeCbBx_PL()
 
             End If
 

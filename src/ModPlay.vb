@@ -134,7 +134,6 @@ Public Module ModPlay
     ''' </summary>
     Public Sub _IntrptThr(ByVal _Files As Object)
         Try
-            _InDrop = False     'ドロップの後に DragLeave は来ない
             _InIntrpt = True
             For Each _F As String In CType(_Files, String())
                 _FormMain.Invoke(New Action(Of String)(AddressOf _PlayFile), _F)

@@ -129,13 +129,21 @@ Public Class PlayTests
         Env.Start(Nothing, 2)
         _FeedPlay("N")
         Dim _Drop = Wav("drop.wav", 0.2)
-        _InDrop = True
         Dim _Out = Out(Sub() _IntrptThr(New String() {_Drop}))
         Assert.Contains("drop.wav", _Out)
         Assert.EndsWith("t1.wav", _WMP.URL)
         Assert.True(_InPlay)
-        Assert.False(_InDrop)
         Assert.False(_InIntrpt)
+
+        _PausePlay()                    'ポーズ中のドロップは無視され、ホバーは止まらない
+        Dim _E As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {_Drop}), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
+        Fire(_FormMini, "_Me_DragEnter", _E)
+        Fire(_FormMini, "_Me_DragDrop", _E)
+        _ResumePlay()
+        _EnbHvr = True
+        Cursor.Position = New Point(_FormMini.Left + 120, _FormMini.Top + 5)
+        Fire(_FormMini, "All_MouseMove")
+        Assert.True(_F3HoverRun)
     End Sub
 
 End Class
