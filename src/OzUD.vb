@@ -205,11 +205,10 @@ Namespace Global.OzUD
             Return (_Sec \ 3600) * 10000 + ((_Sec Mod 3600) \ 60) * 100 + _Sec Mod 60
         End Function
 
-        ''' <summary>Shows Value in the text box.</summary>
+        ''' <summary>Shows Value in the text box; in TIME mode from _IntTime, kept with Value.</summary>
         Private Sub _ShowValue()
             If _InputType = EnumInputType.TIME Then
-                Dim _Sec As Integer = CInt(Math.Round(_Value * 3600D))
-                _TB.Text = (_Sec \ 3600).ToString("00") & ":" & ((_Sec Mod 3600) \ 60).ToString("00")
+                _TB.Text = (_IntTime \ 10000).ToString("00") & ":" & ((_IntTime \ 100) Mod 100).ToString("00")
             Else
                 _TB.Text = _Value.ToString("F" & _DecimalPlaces.ToString)
             End If
