@@ -74,7 +74,6 @@ Namespace Global.OzUD
                 Dim _New As Decimal = Math.Min(_Maximum, Math.Max(_Minimum, value))
                 Dim _Chg As Boolean = (_New <> _Value)
                 _Value = _New
-                If _InputType = EnumInputType.TIME Then _IntTime = _ToIntTime(_Value)
                 _ShowValue()
                 If _Chg Then RaiseEvent ValueChanged(Me, New ValueChangedEventArgs)
             End Set
@@ -125,7 +124,6 @@ Namespace Global.OzUD
             End Get
             Set(ByVal value As EnumInputType)
                 _InputType = value
-                If _InputType = EnumInputType.TIME Then _IntTime = _ToIntTime(_Value)
                 _ShowValue()
             End Set
         End Property
@@ -136,6 +134,7 @@ Namespace Global.OzUD
         ''' </summary>
         Public Property IntTime As Integer
             Get
+                If _InputType = EnumInputType.TIME Then Return _ToIntTime(_Value)
                 Return _IntTime
             End Get
             Set(ByVal value As Integer)
@@ -205,10 +204,10 @@ Namespace Global.OzUD
             Return (_Sec \ 3600) * 10000 + ((_Sec Mod 3600) \ 60) * 100 + _Sec Mod 60
         End Function
 
-        ''' <summary>Shows Value in the text box; in TIME mode from _IntTime, kept with Value.</summary>
+        ''' <summary>Shows Value in the text box; in TIME mode as HH:MM of IntTime.</summary>
         Private Sub _ShowValue()
             If _InputType = EnumInputType.TIME Then
-                _TB.Text = (_IntTime \ 10000).ToString("00") & ":" & ((_IntTime \ 100) Mod 100).ToString("00")
+                _TB.Text = (IntTime \ 10000).ToString("00") & ":" & ((IntTime \ 100) Mod 100).ToString("00")
             Else
                 _TB.Text = _Value.ToString("F" & _DecimalPlaces.ToString)
             End If
