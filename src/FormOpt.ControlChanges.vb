@@ -54,12 +54,12 @@ Partial Public Class FormOpt
     End Sub
 #End Region
 
-#Region "_ChkB_InfWnd_Checked_Chg:情報ウインドウ表示するか?"
+#Region "_ChkB_InfWin_Checked_Chg:情報ウインドウ表示するか?"
     ''' <summary>
     ''' The hover box is only editable while the info window box is on. Its checked value is left as
     ''' it was.
     ''' </summary>
-    Private Sub _ChkB_InfWnd_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _ChkB_InfWin.CheckedChanged
+    Private Sub _ChkB_InfWin_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _ChkB_InfWin.CheckedChanged
         Try
             '■ 情報ウインドウ表示する?
             If _ChkB_InfWin.Checked Then

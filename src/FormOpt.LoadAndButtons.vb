@@ -851,7 +851,7 @@ Handles MyBase.Load
 
     '-------------------------------------------------------------------------------------------
     'event handeling 音声 ON OFF 変更
-    Private Sub _ChkB_RpVoice_Changed(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub _ChkB_RqVoice_Changed(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles _ChkB_RqVoice.CheckedChanged
 
         Try
