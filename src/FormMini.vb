@@ -80,7 +80,7 @@ Public Class FormMini
                 Else
                     ' CInt rounds the position in seconds, so 10.4 counts as 10 and steps back,
                     ' while 10.6 counts as 11 and restarts the track.
-                    _CurTime = CInt(CType(_WMP, WMPLib.IWMPPlayer4).controls.currentPosition)
+                    _CurTime = CInt(_WMP.controls.currentPosition)
                     If _CurTime > 10 Then
                         _SeekPlay(0.0R)
                     Else
@@ -373,7 +373,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
             If _RqRnd Then
                 _SeekPlay(0.0R)
             Else
-                _CurTime = CInt(CType(_WMP, WMPLib.IWMPPlayer4).controls.currentPosition)
+                _CurTime = CInt(_WMP.controls.currentPosition)
                 If _CurTime > 10 Then
                     _SeekPlay(0.0R)
                 Else
@@ -409,9 +409,9 @@ Exit_Proc:      'ホバーによるコマンドは中止
             End If
             _BaseVolMP3 = _FormMain._HSB_BaseVol.Value
             ' The WMP volume takes the same 0 to 100 value as the scroll bar.
-            CType(_WMP, WMPLib.IWMPPlayer4).settings.volume = _BaseVolMP3
+            _WMP.settings.volume = _BaseVolMP3
             _TT.SetToolTip(_FormMain._HSB_BaseVol, "MP3ﾎﾞﾘｭｰﾑ " & _BaseVolMP3.ToString)
-            _FormMain._ChkB_Dis_Mod.Text = CType(_WMP, WMPLib.IWMPPlayer4).settings.volume.ToString
+            _FormMain._ChkB_Dis_Mod.Text = _WMP.settings.volume.ToString
             _FormMain._ChkB_Dis_Mod.Checked = False
         Catch ex As Exception
             _LogOut(ex)
@@ -427,9 +427,9 @@ Exit_Proc:      'ホバーによるコマンドは中止
                 _FormMain._HSB_BaseVol.Value -= 5
             End If
             _BaseVolMP3 = _FormMain._HSB_BaseVol.Value
-            CType(_WMP, WMPLib.IWMPPlayer4).settings.volume = _BaseVolMP3
+            _WMP.settings.volume = _BaseVolMP3
             _TT.SetToolTip(_FormMain._HSB_BaseVol, "MP3ﾎﾞﾘｭｰﾑ " & _BaseVolMP3.ToString)
-            _FormMain._ChkB_Dis_Mod.Text = CType(_WMP, WMPLib.IWMPPlayer4).settings.volume.ToString
+            _FormMain._ChkB_Dis_Mod.Text = _WMP.settings.volume.ToString
             _FormMain._ChkB_Dis_Mod.Checked = False
         Catch ex As Exception
             _LogOut(ex)
@@ -489,7 +489,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
                 If _RqRnd Then
                     _SeekPlay(0.0R)
                 Else
-                    _CurTime = CInt(CType(_WMP, WMPLib.IWMPPlayer4).controls.currentPosition)
+                    _CurTime = CInt(_WMP.controls.currentPosition)
                     If _CurTime > 10 Then
                         _SeekPlay(0.0R)
                     Else
@@ -513,7 +513,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
                 ' A cursor on or left of the left edge strip gives zero or less, so no seek
                 ' happens there.
                 If _PrcR > 0 Then
-                    _Seek = CInt(CType(_WMP, WMPLib.IWMPPlayer4).currentMedia.duration * _PrcR)
+                    _Seek = CInt(_WMP.currentMedia.duration * _PrcR)
                     ' CInt rounds, so a result under 0.5 second becomes 0 and is skipped; this
                     ' zone never seeks back to the very start.
                     If _Seek > 0 Then
@@ -565,7 +565,7 @@ Exit_Proc:      'ホバーによるコマンドは中止
                     _G.FillRectangle(_LinGradientBr, New Rectangle(0, 0, _Fm3W, _Fm3H))
                 End Using
 
-                Using _LinGradientBr As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, _Fm3W - (2 * _EdgW), _Fm3H), Color.DarkCyan, Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)), Drawing2D.LinearGradientMode.Vertical)
+                Using _LinGradientBr As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, _Fm3W - (2 * _EdgW), _Fm3H), Color.DarkCyan, Color.FromArgb(192, 255, 255), Drawing2D.LinearGradientMode.Vertical)
                     _LinGradientBr.GammaCorrection = True
                     ' The brush rectangle starts at 0 but the fill starts at _EdgW; this is
                     ' harmless only because the gradient is vertical.

@@ -15,14 +15,6 @@ Namespace WMPLib
         wmppsReady = 10
     End Enum
 
-    Public Interface IWMPPlayer4
-        Property URL As String
-        ReadOnly Property controls As IWMPControls
-        ReadOnly Property settings As IWMPSettings
-        ReadOnly Property currentMedia As IWMPMedia
-        ReadOnly Property playState As WMPPlayState
-    End Interface
-
     Public Interface IWMPControls
         Sub play()
         Sub pause()
@@ -43,7 +35,7 @@ Namespace WMPLib
     ''' One object serves as the player, its controls, its settings and its current media.
     ''' </summary>
     Public Class WindowsMediaPlayer
-        Implements IWMPPlayer4, IWMPControls, IWMPSettings, IWMPMedia
+        Implements IWMPControls, IWMPSettings, IWMPMedia
 
         Private _URL As String = ""
         Private _Dur As Double
@@ -51,7 +43,7 @@ Namespace WMPLib
         Private ReadOnly _Run As New Stopwatch
         Private _State As WMPPlayState = WMPPlayState.wmppsUndefined
 
-        Public Property URL As String Implements IWMPPlayer4.URL
+        Public Property URL As String
             Get
                 Return _URL
             End Get
@@ -65,19 +57,19 @@ Namespace WMPLib
             End Set
         End Property
 
-        Public ReadOnly Property controls As IWMPControls Implements IWMPPlayer4.controls
+        Public ReadOnly Property controls As IWMPControls
             Get
                 Return Me
             End Get
         End Property
 
-        Public ReadOnly Property settings As IWMPSettings Implements IWMPPlayer4.settings
+        Public ReadOnly Property settings As IWMPSettings
             Get
                 Return Me
             End Get
         End Property
 
-        Public ReadOnly Property currentMedia As IWMPMedia Implements IWMPPlayer4.currentMedia
+        Public ReadOnly Property currentMedia As IWMPMedia
             Get
                 Return Me
             End Get
@@ -86,7 +78,7 @@ Namespace WMPLib
         ''' <summary>
         ''' Playing turns into MediaEnded once the position has reached a known length.
         ''' </summary>
-        Public ReadOnly Property playState As WMPPlayState Implements IWMPPlayer4.playState
+        Public ReadOnly Property playState As WMPPlayState
             Get
                 If _State = WMPPlayState.wmppsPlaying AndAlso _Dur > 0 AndAlso currentPosition >= _Dur Then
                     _Run.Reset()
