@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 Imports System.Drawing.Imaging
 Imports System.Data.SQLite
-Imports Cnst = ZalbeVo.OzMP3Const
 
 Partial Public Class FormOpt
     Inherits System.Windows.Forms.Form
